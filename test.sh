@@ -6,5 +6,6 @@ dotnet build src/App.vbproj
 dotnet build tests
 setsid ./start.sh &
 trap 'kill -- -$!' EXIT
-until curl -sf -o /dev/null "http://127.0.0.1:${PORT:-8080}/Charts/ChartViewer.aspx"; do sleep 1; done
+export CHART_URL=${CHART_URL:-http://127.0.0.1:${PORT:-8080}/Charts/ChartViewer.aspx}
+until curl -sf -o /dev/null "$CHART_URL"; do sleep 1; done
 dotnet test tests --no-build
