@@ -55,8 +55,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control3() As HtmlTitle
-            Dim title As New HtmlTitle()
-            Return title
+            Return New HtmlTitle()
         End Function
 
         <DebuggerNonUserCode()>
@@ -109,14 +108,11 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control4(__ctrl As System.Web.UI.ScriptReferenceCollection)
-            Dim coreReference As System.Web.UI.ScriptReference = __BuildControl__control5()
             ' Scripts load in collection order: core first, then jQuery, then the include that
             ' depends on it.
-            __ctrl.Add(coreReference)
-            Dim jQueryReference As System.Web.UI.ScriptReference = __BuildControl__control6()
-            __ctrl.Add(jQueryReference)
-            Dim jQueryIncludeReference As System.Web.UI.ScriptReference = __BuildControl__control7()
-            __ctrl.Add(jQueryIncludeReference)
+            __ctrl.Add(__BuildControl__control5())
+            __ctrl.Add(__BuildControl__control6())
+            __ctrl.Add(__BuildControl__control7())
         End Sub
 
         <DebuggerNonUserCode()>
@@ -136,10 +132,8 @@ Namespace ASP
             chart.ID = "RadHtmlChart1"
             ' These are the initial 445 x 363 pixel sizes. The head script resets both to 100%
             ' after load and repaints.
-            Dim size As New System.Web.UI.WebControls.Unit(363.0R, System.Web.UI.WebControls.UnitType.Pixel)
-            chart.Height = size
-            size = New System.Web.UI.WebControls.Unit(445.0R, System.Web.UI.WebControls.UnitType.Pixel)
-            chart.Width = size
+            chart.Height = New Unit(363.0R, UnitType.Pixel)
+            chart.Width = New Unit(445.0R, UnitType.Pixel)
             Return chart
         End Function
 
